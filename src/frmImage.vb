@@ -81,6 +81,8 @@ Public Class frmImage
 			Me.Hide()
 			Dim copyForm As New frmCopyWindow
 			copyForm.ShowDialog()
+			' The dialog ends by hiding itself, which on Mono leaves this window disabled.
+			Me.Enabled = True
 			'update the graphic memory buffer
 			mBMPIn = copyForm.mbmp
 			copyForm.Close()
@@ -517,6 +519,8 @@ Public Class frmImage
 		Me.Hide()
 		myImageAddtextForm = New frmImageAddText()
 		myImageAddtextForm.ShowDialog()
+		' The dialog ends by hiding itself, which on Mono leaves this window disabled.
+		Me.Enabled = True
 		mblnAddText = myImageAddtextForm.mblnAddText
 		TB = myImageAddtextForm.TextBox1
 		TB.Height = calcTextBoxHeight(TB, intImageWidth)

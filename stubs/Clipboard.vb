@@ -25,6 +25,11 @@ Public Class Clipboard
     Public Shared Function GetDataObject() As IDataObject
         If IO.File.Exists(mstrPrintScreenFile) Then
             IO.File.Delete(mstrPrintScreenFile)
+            ' Windows hides a window at once; Mono sends the hide to the X server only when messages
+            ' are next read, and the window manager then takes the frame away.
+            Application.DoEvents()
+            Threading.Thread.Sleep(300)
+            Application.DoEvents()
             Dim rctScreen As Rectangle = Screen.PrimaryScreen.Bounds
             Using bmpScreen As New Bitmap(rctScreen.Width, rctScreen.Height)
                 Graphics.FromImage(bmpScreen).CopyFromScreen(rctScreen.Location, Point.Empty, rctScreen.Size)
