@@ -138,6 +138,8 @@ Public Class frmCopyWindow
             Me.Hide()
             frmTemp = New frmWebCapture
             frmTemp.ShowDialog()
+            ' The dialog ends by hiding itself, which on Mono leaves this window disabled.
+            Me.Enabled = True
             ' Takes whatever frmWebCapture left in mBMP. The MouseUp handler tests it for Nothing.
             Me.mbmp = frmTemp.mBMP
 

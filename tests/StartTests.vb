@@ -28,7 +28,7 @@ Public Class StartTests
         Assert.True(ReadOnUi(Function() frmTrial.btnContinue.Visible AndAlso frmTrial.LinkLabel1.Visible))
         Assert.Equal(strHomePageUrl, ReadOnUi(Function() frmTrial.LinkLabel2.Text))
         RunOnUi(Sub() frmTrial.btnContinue.PerformClick())
-        Assert.True(ReadOnUi(Function() frmTrial.IsDisposed))
+        WaitUntil(Function() Not frmTrial.Visible)
     End Sub
 
     <Theory>

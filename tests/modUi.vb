@@ -88,18 +88,38 @@ Module modUi
                 End Sub)
     End Sub
 
-    Public Sub ClickOn(ByVal ctl As Control, Optional ByVal intClicks As Integer = 1)
-        Dim rct As Rectangle = ReadOnUi(Function() ctl.RectangleToScreen(ctl.ClientRectangle))
-        Xdotool("mousemove " & rct.X + rct.Width \ 2 & " " & rct.Y + rct.Height \ 2 & " click --repeat " & intClicks & " --delay 100 1")
+    ''' <summary>
+    ''' Clicks the control at its centre, or at the point of it given.
+    ''' </summary>
+    Public Sub ClickOn(ByVal ctl As Control, Optional ByVal intClicks As Integer = 1, Optional ByVal ptAt As Point? = Nothing)
+        Dim pt As Point = ReadOnUi(Function() If(ptAt, New Point(ctl.ClientSize.Width \ 2, ctl.ClientSize.Height \ 2)))
+        Xdotool("mousemove --window " & WindowOf(ctl) & " " & pt.X & " " & pt.Y & " click --repeat " & intClicks & " --delay 100 1")
     End Sub
 
     ''' <summary>
     ''' Presses the left button at one point of the control and releases it at another.
     ''' </summary>
     Public Sub Drag(ByVal ctl As Control, ByVal ptFrom As Point, ByVal ptTo As Point)
-        ptFrom = ReadOnUi(Function() ctl.PointToScreen(ptFrom))
-        ptTo = ReadOnUi(Function() ctl.PointToScreen(ptTo))
-        Xdotool("mousemove " & ptFrom.X & " " & ptFrom.Y & " mousedown 1 mousemove " & ptTo.X & " " & ptTo.Y & " sleep 0.2 mouseup 1")
+        Dim strWindow As String = WindowOf(ctl)
+        Xdotool("mousemove --window " & strWindow & " " & ptFrom.X & " " & ptFrom.Y & " mousedown 1 mousemove --window " & strWindow & " " & ptTo.X & " " & ptTo.Y & " sleep 0.2 mouseup 1")
+    End Sub
+
+    ''' <summary>
+    ''' The control's own X window, so a click lands on it wherever the window manager put it.
+    ''' </summary>
+    Private Function WindowOf(ByVal ctl As Control) As String
+        Return ReadOnUi(Function() ctl.Handle.ToString())
+    End Function
+
+    ''' <summary>
+    ''' Closes every form a test left open, dialogs included.
+    ''' </summary>
+    Public Sub CloseAllForms()
+        RunOnUi(Sub()
+                    For Each frmOpen As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                        frmOpen.Dispose()
+                    Next
+                End Sub)
     End Sub
 
     Public Sub Xdotool(ByVal strArgs As String)
@@ -123,8 +143,8 @@ Module modUi
         Return strPath
     End Function
 
-    Public Function ColourAt(ByVal img As Image, ByVal x As Integer, ByVal y As Integer) As Color
-        Return Color.FromArgb(CType(img, Bitmap).GetPixel(x, y).ToArgb())
+    Public Function ColourAt(ByVal img As Image, ByVal x As Integer, ByVal y As Integer) As Integer
+        Return CType(img, Bitmap).GetPixel(x, y).ToArgb()
     End Function
 
 End Module
