@@ -34,14 +34,14 @@ Partial Class frmEULA
         Me.txtEULA.ReadOnly = True
         Me.txtEULA.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.txtEULA.Size = New System.Drawing.Size(440, 280)
-        Me.txtEULA.TabIndex = 0
+        Me.txtEULA.TabIndex = 1
         '
         'btnOk
         '
         Me.btnOk.Location = New System.Drawing.Point(188, 312)
         Me.btnOk.Name = "btnOk"
         Me.btnOk.Size = New System.Drawing.Size(96, 24)
-        Me.btnOk.TabIndex = 1
+        Me.btnOk.TabIndex = 0
         Me.btnOk.Text = "Ok"
         '
         'frmEULA
