@@ -1,11 +1,7 @@
 Public Class CaptureTests
     Implements IDisposable
 
-    Private frm As frmImage = ReadOnUi(Function()
-                                          Dim frmMain As New frmImage
-                                          frmMain.Show()
-                                          Return frmMain
-                                      End Function)
+    Private frm As frmImage = ShowMainWindow()
 
     Public Sub Dispose() Implements IDisposable.Dispose
         CloseAllForms()

@@ -1,15 +1,7 @@
 Public Class MainWindowTests
     Implements IDisposable
 
-    Private frm As frmImage = ReadOnUi(Function()
-                                          Dim frmMain As New frmImage
-                                          ' Mono's file dialog can deadlock making thumbnails of the
-                                          ' pictures in the folder it opens, so it opens an empty one.
-                                          frmMain.OpenFileDialog1.InitialDirectory = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "empty")).FullName
-                                          frmMain.SaveFileDialog1.InitialDirectory = frmMain.OpenFileDialog1.InitialDirectory
-                                          frmMain.Show()
-                                          Return frmMain
-                                      End Function)
+    Private frm As frmImage = ShowMainWindow()
 
     Public Sub Dispose() Implements IDisposable.Dispose
         CloseAllForms()

@@ -112,6 +112,20 @@ Module modUi
     End Function
 
     ''' <summary>
+    ''' The main window, shown as Sub Main shows it. Mono's file dialog can deadlock making
+    ''' thumbnails of the pictures in the folder it opens, so its dialogs open an empty one.
+    ''' </summary>
+    Public Function ShowMainWindow() As frmImage
+        Return ReadOnUi(Function()
+                            Dim frmMain As New frmImage
+                            frmMain.OpenFileDialog1.InitialDirectory = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "empty")).FullName
+                            frmMain.SaveFileDialog1.InitialDirectory = frmMain.OpenFileDialog1.InitialDirectory
+                            frmMain.Show()
+                            Return frmMain
+                        End Function)
+    End Function
+
+    ''' <summary>
     ''' Closes every form a test left open, dialogs included.
     ''' </summary>
     Public Sub CloseAllForms()
