@@ -16,8 +16,10 @@ Module modMain
     Const mintTrialDays As Integer = 30
 
     Public Sub Main()
-        NewTrialPrompt().ShowDialog()
-        Application.Run(New frmImage)
+        Dim frmTrial As frmBuyNow = NewTrialPrompt()
+        frmTrial.ShowDialog()
+        ' However the prompt of an expired trial is closed, the main window does not open.
+        If Not frmTrial.blnTrialExpired Then Application.Run(New frmImage)
     End Sub
 
     ''' <summary>

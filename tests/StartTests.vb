@@ -49,17 +49,44 @@ Public Class StartTests
     <InlineData(False)>
     <InlineData(True)>
     Public Sub TheProgramStartsWithTheTrialPromptAndExitEndsIt(ByVal blnContinueTrial As Boolean)
-        Dim psiProgram As New ProcessStartInfo("mono", """" & IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ImageGrabber.exe") & """")
-        psiProgram.UseShellExecute = False
+        Dim psiProgram As ProcessStartInfo = NewProgramStart()
         psiProgram.EnvironmentVariables("HOME") = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "home" & Guid.NewGuid().ToString("N"))).FullName
+        RunProgramUntilItEnds(psiProgram, Sub(strFind)
+                                              If blnContinueTrial Then
+                                                  Xdotool(strFind & """^Continue Trial$"" mousemove --window %1 4 4 click 1")
+                                                  ' Mono shows the main window before it is maximized: Exit is clicked once it fills the screen.
+                                                  WaitUntil(Function() Xdotool(strFind & """^Image Grabber$"" getwindowgeometry %1").Contains("Geometry: " & Screen.PrimaryScreen.Bounds.Width & "x"))
+                                              End If
+                                              Xdotool(strFind & """^Exit$"" mousemove --window %1 4 4 click 1")
+                                          End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Runs the built program, which reads this test's settings, with the first start stored 31
+    ''' days back, and closes the expired trial prompt through the window manager.
+    ''' </summary>
+    <Fact>
+    Public Sub AnExpiredTrialPromptClosedThroughTheWindowManagerEndsTheProgram()
+        SaveSetting("ImageGrabber", "Trial", "FirstStart", Format(Today.AddDays(-31), "yyyy-MM-dd"))
+        RunProgramUntilItEnds(NewProgramStart(), Sub(strFind)
+                                                     Xdotool(strFind & """^Buy Now$"" windowactivate --sync %1")
+                                                     ' A key of its own: chained after a search, xdotool would send it to the window, not the window manager.
+                                                     Xdotool("key alt+F4")
+                                                 End Sub)
+    End Sub
+
+    Private Function NewProgramStart() As ProcessStartInfo
+        Return New ProcessStartInfo("mono", """" & IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ImageGrabber.exe") & """") With {.UseShellExecute = False}
+    End Function
+
+    ''' <summary>
+    ''' Starts the program, takes the steps, given the xdotool search for its visible windows by
+    ''' name, and asserts that the program then ends.
+    ''' </summary>
+    Private Sub RunProgramUntilItEnds(ByVal psiProgram As ProcessStartInfo, ByVal subSteps As Action(Of String))
         Using prcProgram As Process = Process.Start(psiProgram)
             Try
-                Dim strFind As String = "search --sync --onlyvisible --pid " & prcProgram.Id & " --name "
-                If blnContinueTrial Then
-                    Xdotool(strFind & """^Continue Trial$"" mousemove --window %1 4 4 click 1")
-                    Xdotool(strFind & """^Image Grabber$""")
-                End If
-                Xdotool(strFind & """^Exit$"" mousemove --window %1 4 4 click 1")
+                subSteps("search --sync --onlyvisible --pid " & prcProgram.Id & " --name ")
                 Assert.True(prcProgram.WaitForExit(20000))
             Finally
                 If Not prcProgram.HasExited Then prcProgram.Kill()

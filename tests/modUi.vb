@@ -136,11 +136,12 @@ Module modUi
                 End Sub)
     End Sub
 
-    Public Sub Xdotool(ByVal strArgs As String)
-        Using prc As Process = Process.Start(New ProcessStartInfo("xdotool", strArgs) With {.UseShellExecute = False})
+    Public Function Xdotool(ByVal strArgs As String) As String
+        Using prc As Process = Process.Start(New ProcessStartInfo("xdotool", strArgs) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Xdotool = prc.StandardOutput.ReadToEnd()
             prc.WaitForExit()
         End Using
-    End Sub
+    End Function
 
     ''' <summary>
     ''' A picture of four coloured quarters, red, green / blue, yellow, saved as PNG.
