@@ -31,8 +31,8 @@ Public Class Clipboard
             Threading.Thread.Sleep(300)
             Application.DoEvents()
             Dim rctScreen As Rectangle = Screen.PrimaryScreen.Bounds
-            Using bmpScreen As New Bitmap(rctScreen.Width, rctScreen.Height)
-                Graphics.FromImage(bmpScreen).CopyFromScreen(rctScreen.Location, Point.Empty, rctScreen.Size)
+            Using bmpScreen As New Bitmap(rctScreen.Width, rctScreen.Height), g As Graphics = Graphics.FromImage(bmpScreen)
+                g.CopyFromScreen(rctScreen.Location, Point.Empty, rctScreen.Size)
                 SetDataObject(bmpScreen, True)
             End Using
         End If
