@@ -45,6 +45,7 @@ Public Class frmAbout
     Private Sub LinkEULA_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkEULA.LinkClicked
         Dim frmEula As New frmEULA
         frmEula.ShowDialog()
+        frmEula.Dispose()
     End Sub
 
     ''' <summary>

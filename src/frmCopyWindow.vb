@@ -18,7 +18,7 @@ Public Class frmCopyWindow
 #End Region
     Const KEYEVENTF_KEYUP As Integer = 2
     Const VK_SNAPSHOT As Integer = 44
-    Private Declare Sub keybd_event Lib "user32" (ByVal bVk As Byte, ByVal bScan As Byte, ByVal dwFlags As Long, ByVal dwExtraInfo As Long)
+    Private Declare Sub keybd_event Lib "user32" (ByVal bVk As Byte, ByVal bScan As Byte, ByVal dwFlags As Integer, ByVal dwExtraInfo As IntPtr)
     Const VK_MENU As Integer = 18
 
     Dim mblnAboveVer4 As Boolean
@@ -67,11 +67,13 @@ Public Class frmCopyWindow
             Do
             Loop Until Now > dd
             ' The scan code sent depends on the OS major version read at load: 0 above version 4,
-            ' otherwise 1.
+            ' otherwise 1. Each press is followed by its release.
             If mblnAboveVer4 = True Then
                 keybd_event(VK_SNAPSHOT, 0, 0, 0)
+                keybd_event(VK_SNAPSHOT, 0, KEYEVENTF_KEYUP, 0)
             Else
                 keybd_event(VK_SNAPSHOT, 1, 0, 0)
+                keybd_event(VK_SNAPSHOT, 1, KEYEVENTF_KEYUP, 0)
             End If
 
         Catch
@@ -144,7 +146,9 @@ Public Class frmCopyWindow
             Me.mbmp = frmTemp.mBMP
 
             frmTemp.Close()
+            frmTemp.Dispose()
         Catch
+            MsgBox(Err.Description)
         End Try
     End Sub
 

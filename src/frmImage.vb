@@ -70,6 +70,7 @@ Public Class frmImage
 		sngNumLines = CType(intTotalWidth, System.Single) / intWidth
 		sngNumLines = CType(System.Math.Ceiling(sngNumLines), System.Single)
 		intCalcHeight = (CType(System.Math.Ceiling(sngNumLines * TxtBox.Font.Height), Integer))
+		grfx.Dispose()
 		Return intCalcHeight
 
 	End Function
@@ -128,7 +129,8 @@ Public Class frmImage
 				If DlgResult = DialogResult.OK Then
 					'show the thumbnail image
 					mblnBMPLoading = True
-					mBMPIn = System.Drawing.Bitmap.FromFile(.FileName)
+					' Read through memory, so the file is not held open while the image is in use.
+					mBMPIn = New Bitmap(New MemoryStream(File.ReadAllBytes(.FileName)))
 					LoadPictureBox(100)
 					'set default resize to 100%
 					cboResize.Text = 100
@@ -208,6 +210,8 @@ Public Class frmImage
 			PictureBox1.Image = bmp
 			'refresh graphics buffer so that user can crop rotated image
 			mBMPIn = CType(PictureBox1.Image.Clone(), Bitmap)
+			'the rotated image is the size shown, so restore resize box to 100%
+			cboResize.Text = 100
 
 			Me.Refresh()
 		Catch
@@ -335,6 +339,9 @@ Public Class frmImage
 			  Color.Black, Color.White)
 			Dim pen As New Pen(hbr)
 			gr.DrawRectangle(pen, rct)
+			pen.Dispose()
+			hbr.Dispose()
+			gr.Dispose()
 		End If
 	End Sub
 	Private Function AppPath() As String
@@ -514,6 +521,8 @@ Public Class frmImage
 		Dim intImageYloc As Integer
 		Dim intNewImageHeight As Integer
 		Dim TB As New System.Windows.Forms.RichTextBox
+		' With no image there is nothing to caption.
+		If PictureBox1.Image Is Nothing Then Exit Sub
 		intImageWidth = PictureBox1.Image.Width
 		intImageHeight = PictureBox1.Image.Height
 		Me.Hide()
@@ -615,7 +624,8 @@ Public Class frmImage
 				.Refresh()
 			End With
 			mBMPIn = CType(PictureBox1.Image.Clone(), Bitmap)
-			' Re-applies the current percentage to the new captioned image.
+			' The captioned image is made at the size shown, so it becomes the loaded image at 100%.
+			cboResize.Text = 100
 			btnResize_Click(sender, e)
 		End If
 	End Sub

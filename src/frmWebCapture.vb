@@ -9,6 +9,7 @@ Public Class frmWebCapture
     Public Declare Function GetWindow1 Lib "user32" Alias "GetWindow" (ByVal hWnd As Long, ByVal wCmd As Long) As IntPtr
     Public Declare Function PrintWindow Lib "user32" Alias "PrintWindow" (ByVal hWnd As IntPtr, ByVal hdcBlt As IntPtr, ByVal nFlags As Long) As Long
     Private Declare Auto Function BitBlt Lib "gdi32.dll" (ByVal hdcDest As IntPtr, ByVal nXDest As Integer, ByVal nYDest As Integer, ByVal nWidth As Integer, ByVal nHeight As Integer, ByVal hdcSrc As IntPtr, ByVal nXSrc As Integer, ByVal nYSrc As Integer, ByVal dwRop As Integer) As Boolean
+    Private Declare Function DeleteObject Lib "gdi32.dll" (ByVal hObject As IntPtr) As Boolean
 
     Public Sub New()
         MyBase.New()
@@ -85,7 +86,7 @@ Public Class frmWebCapture
 
         ' The second row starts at the leftover height, not one full step. Example: a 720x464
         ' browser gives a 462 px window and a 442 px step. A 1000 px page then needs 3 rows, the
-        ' leftover is 1000 - 2*442 = 116, and rows are taken at y = 0, 116 and 558.
+        ' leftover is 1000 - 2*442 = 116, and rows are asked for at y = 0, 116 and 558.
         Dim intFinalHeight As Integer = intDocumentHeight - (intYFrags - 1) * (intWinHeight - intHorzScrollBarOffset)
         Dim IntFinalWidth As Integer = intDocumentWidth - intVertScrollBarOffset - (intXFrags - 1) * (intWinWidth - intHorzScrollBarOffset)
 
@@ -119,11 +120,20 @@ Public Class frmWebCapture
                 ' Scroll before each grab, because GetBMPFrag copies only what is painted on
                 ' screen at that moment.
                 CType(holddoc, DispHTMLDocument).parentWindow.scrollTo(intXCoord, intYCoord)
+                ' The page scrolls no further than its end, so the position is read back.
+                intXCoord = CType(CType(holddoc, DispHTMLDocument).parentWindow.document.body.getAttribute("scrollLeft", 0), Integer)
+                intYCoord = CType(CType(holddoc, DispHTMLDocument).parentWindow.document.body.getAttribute("scrollTop", 0), Integer)
+                ' Let the browser repaint the scrolled page before it is copied.
+                Application.DoEvents()
                 picWorking = GetBMPFrag(intWinLeft, intWinTop, intWinWidth, intWinHeight)
 
-                tmpImage = System.Drawing.Image.FromHbitmap(picWorking.GetHbitmap())
+                Dim hBitmap As IntPtr = picWorking.GetHbitmap()
+                tmpImage = System.Drawing.Image.FromHbitmap(hBitmap)
+                DeleteObject(hBitmap)
                 ' Draw each tile at its own scroll position so it lands where it sits in the page.
                 tmpGraphics.DrawImage(tmpImage, intXCoord, intYCoord, intWinWidth, intWinHeight)
+                tmpImage.Dispose()
+                picWorking.Dispose()
 
 
             Next tmpY
@@ -135,6 +145,10 @@ Public Class frmWebCapture
         imaChida = New Bitmap(salvarWidth, salvarHeight, g)
         Dim g1 As Graphics = Graphics.FromImage(imaChida)
         g1.DrawImage(objPicBoxSave, 0, 0, salvarWidth, salvarHeight)
+        g1.Dispose()
+        tmpGraphics.Dispose()
+        objPicBoxSave.Dispose()
+        g.Dispose()
 
         ' The rest of the application reads the result from mBMP.
         mBMP = imaChida
@@ -163,6 +177,8 @@ Public Class frmWebCapture
         ' a Graphics while its HDC is held.
         g.ReleaseHdc(tmp_hWndSrcDC)
         tmpPicBoxImage.ReleaseHdc(tmp_hBMPDestDC)
+        tmpPicBoxImage.Dispose()
+        g.Dispose()
         Return picReturn
 
     End Function

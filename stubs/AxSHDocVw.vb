@@ -72,13 +72,13 @@ Namespace AxSHDocVw
         End Sub
 
         ''' <summary>
-        ''' Puts page point (x, y) at the top-left and repaints at once, so a copy of the screen
-        ''' taken right after shows the new view.
+        ''' Puts page point (x, y) at the top-left, as near as the page's end allows, and repaints
+        ''' when messages are next read, as a browser does.
         ''' </summary>
         Private Sub ScrollPage(ByVal x As Integer, ByVal y As Integer)
-            mintScrollX = x
-            mintScrollY = y
-            Me.Refresh()
+            mintScrollX = Math.Max(0, Math.Min(x, mintPageWidth - Me.ClientSize.Width))
+            mintScrollY = Math.Max(0, Math.Min(y, mintPageHeight - Me.ClientSize.Height))
+            Me.Invalidate()
         End Sub
 
         ''' <summary>
@@ -116,8 +116,8 @@ Namespace AxSHDocVw
             End Sub
 
             ''' <summary>
-            ''' scrollWidth and scrollHeight give the size of the whole drawn text; other
-            ''' attributes are not set.
+            ''' scrollWidth and scrollHeight give the size of the whole drawn text, scrollLeft and
+            ''' scrollTop the scroll position; other attributes are not set.
             ''' </summary>
             Public Function getAttribute(ByVal strAttributeName As String, ByVal lFlags As Integer) As Object Implements mshtml.IHTMLElement.getAttribute
                 Select Case strAttributeName
@@ -125,6 +125,10 @@ Namespace AxSHDocVw
                         Return mctlBrowser.mintPageWidth
                     Case "scrollHeight"
                         Return mctlBrowser.mintPageHeight
+                    Case "scrollLeft"
+                        Return mctlBrowser.mintScrollX
+                    Case "scrollTop"
+                        Return mctlBrowser.mintScrollY
                 End Select
                 Return Nothing
             End Function

@@ -23,28 +23,31 @@ Public Class CaptureTests
     End Sub
 
     ''' <summary>
-    ''' The picture shows only the window under the program's; then the main window takes clicks
-    ''' again: Rotate Image turns the picture.
+    ''' The picture shows only the window under the program's, and a second Copy Screen takes a
+    ''' new picture; then the main window takes clicks again: Rotate Image turns the picture.
     ''' </summary>
     <Fact>
     Public Sub CopyScreenBringsBackThePictureOfTheWholeScreenWithoutTheProgramsWindows()
         Dim rctScreen As Rectangle = ReadOnUi(Function() Screen.PrimaryScreen.Bounds)
-        ' A window as large as the screen, under the main window, of a colour neither program window shows.
+        ' A window as large as the screen, under the main window, of colours neither program window shows.
         Dim frmBack As Form = ReadOnUi(Function()
-                                           Dim frmShown As New Form With {.FormBorderStyle = FormBorderStyle.None, .BackColor = Color.Magenta, .StartPosition = FormStartPosition.Manual, .Bounds = rctScreen}
+                                           Dim frmShown As New Form With {.FormBorderStyle = FormBorderStyle.None, .StartPosition = FormStartPosition.Manual, .Bounds = rctScreen}
                                            frmShown.Show()
                                            frm.Activate()
                                            Return frmShown
                                        End Function)
         Try
-            Thread.Sleep(500)
-            ClickOn(OpenCaptureMode().btnCopyWindow)
-            WaitUntil(Function() frm.Visible AndAlso frm.btnSaveBitmap.Enabled)
-            Dim img As Image = ReadOnUi(Function() frm.PictureBox1.Image)
-            Assert.Equal(rctScreen.Size, img.Size)
-            For x As Integer = 0 To rctScreen.Width - 1 Step 32
-                For y As Integer = 0 To rctScreen.Height - 1 Step 32
-                    Assert.Equal(Color.Magenta.ToArgb(), ColourAt(img, x, y))
+            For Each clrBack As Color In {Color.Magenta, Color.Cyan}
+                RunOnUi(Sub() frmBack.BackColor = clrBack)
+                Thread.Sleep(500)
+                ClickOn(OpenCaptureMode().btnCopyWindow)
+                WaitUntil(Function() frm.Visible AndAlso frm.btnSaveBitmap.Enabled)
+                Dim img As Image = ReadOnUi(Function() frm.PictureBox1.Image)
+                Assert.Equal(rctScreen.Size, img.Size)
+                For x As Integer = 0 To rctScreen.Width - 1 Step 32
+                    For y As Integer = 0 To rctScreen.Height - 1 Step 32
+                        Assert.Equal(clrBack.ToArgb(), ColourAt(img, x, y))
+                    Next
                 Next
             Next
             ClickOn(frm.btnRotate)
@@ -55,13 +58,14 @@ Public Class CaptureTests
     End Sub
 
     ''' <summary>
-    ''' A page taller and wider than the browser control comes back whole, as the stand-in browser
-    ''' draws it in a control large enough to hold it.
+    ''' A page wider than the browser control, and tall enough for three rows of tiles (each 22
+    ''' pixels shorter than the control), comes back whole, as the stand-in browser draws it in a
+    ''' control large enough to hold it.
     ''' </summary>
     <Fact>
     Public Sub CopyWebpageJoinsTheWholePageIntoOnePicture()
         Dim strPage As String = IO.Path.Combine(IO.Path.GetTempPath(), "page.html")
-        IO.File.WriteAllText(strPage, "<html><body>" & String.Join(vbLf, Enumerable.Range(0, 55).Select(Function(i) "Line " & i & " " & New String("x"c, 90 + i * 2))) & "</body></html>")
+        IO.File.WriteAllText(strPage, "<html><body>" & String.Join(vbLf, Enumerable.Range(0, 70).Select(Function(i) "Line " & i & " " & New String("x"c, 90 + i * 3 \ 2))) & "</body></html>")
         Dim strUrl As String = New Uri(strPage).AbsoluteUri
         ListWindows(strUrl)
         Dim frmCopy As frmCopyWindow = OpenCaptureMode()
@@ -92,7 +96,7 @@ Public Class CaptureTests
                                                  Graphics.FromImage(bmpWhole).CopyFromScreen(axWhole.PointToScreen(Point.Empty), Point.Empty, axWhole.ClientSize)
                                                  Return bmpWhole
                                              End Function)
-            Assert.True(imgWhole.Width > frmWeb.AxWebBrowser1.Width AndAlso imgWhole.Height > frmWeb.AxWebBrowser1.Height)
+            Assert.True(imgWhole.Width > frmWeb.AxWebBrowser1.Width AndAlso imgWhole.Height > 2 * (frmWeb.AxWebBrowser1.Height - 22))
             Assert.Equal(imgWhole.Size, imgPage.Size)
             For x As Integer = 0 To imgWhole.Width - 1
                 For y As Integer = 0 To imgWhole.Height - 1

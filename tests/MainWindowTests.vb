@@ -112,6 +112,20 @@ Public Class MainWindowTests
         Assert.Equal(Color.Red.ToArgb(), ColourAt(Shown, 35, 5))
     End Sub
 
+    ''' <summary>
+    ''' The image rotated at 200% is the new loaded image: Resize at the percentage then shown
+    ''' leaves it as it is.
+    ''' </summary>
+    <Fact>
+    Public Sub RotateImageAfterAResizeDoesNotScaleItTwice()
+        LoadQuarters(60, 40)
+        Resize("200")
+        WaitUntil(Function() frm.PictureBox1.Image.Size = New Size(120, 80))
+        RunOnUi(Sub() frm.btnRotate.PerformClick())
+        RunOnUi(Sub() frm.btnResize.PerformClick())
+        Assert.Equal(New Size(80, 120), Shown.Size)
+    End Sub
+
     Private Sub Resize(ByVal strPercent As String)
         RunOnUi(Sub() frm.cboResize.Text = strPercent)
         StartOnUi(Sub() frm.btnResize.PerformClick())
@@ -151,11 +165,7 @@ Public Class MainWindowTests
     ''' The caption band is white, as the text box is, and the caption leaves its right end blank.
     ''' The main window then takes clicks again: Rotate Image turns the captioned picture.
     ''' </summary>
-    <Theory>
-    <InlineData(True)>
-    <InlineData(False)>
-    Public Sub AddTextAddsACaptionBandAboveOrBelow(ByVal blnAbove As Boolean)
-        LoadQuarters(60, 40)
+    Private Sub AddCaption(ByVal blnAbove As Boolean)
         StartOnUi(Sub() frm.btnAddText.PerformClick())
         Dim frmText As frmImageAddText = WaitForForm("frmImageAddText")
         RunOnUi(Sub()
@@ -163,6 +173,14 @@ Public Class MainWindowTests
                     frmText.optAbove.Checked = blnAbove
                     frmText.btnAddText.PerformClick()
                 End Sub)
+    End Sub
+
+    <Theory>
+    <InlineData(True)>
+    <InlineData(False)>
+    Public Sub AddTextAddsACaptionBandAboveOrBelow(ByVal blnAbove As Boolean)
+        LoadQuarters(60, 40)
+        AddCaption(blnAbove)
         WaitUntil(Function() frm.Visible AndAlso frm.PictureBox1.Image.Height > 40)
         Dim intBand As Integer = Shown.Height - 40
         Dim intPictureTop As Integer = IIf(blnAbove, intBand, 0)
@@ -171,6 +189,25 @@ Public Class MainWindowTests
         Assert.Equal(Color.White.ToArgb(), ColourAt(Shown, 59, IIf(blnAbove, 0, 40)))
         ClickOn(frm.btnRotate)
         WaitUntil(Function() frm.PictureBox1.Image.Width = 40 + intBand)
+    End Sub
+
+    ''' <summary>
+    ''' The caption is added to the image as shown at 50%, which is not scaled again.
+    ''' </summary>
+    <Fact>
+    Public Sub AddTextKeepsTheWidthOfAResizedImage()
+        LoadQuarters(60, 40)
+        Resize("50")
+        WaitUntil(Function() frm.PictureBox1.Image.Size = New Size(30, 20))
+        AddCaption(True)
+        WaitUntil(Function() frm.Visible AndAlso frm.PictureBox1.Image.Height <> 20)
+        Assert.Equal(30, Shown.Width)
+    End Sub
+
+    <Fact>
+    Public Sub AddTextWithNoImageOpensNoDialog()
+        RunOnUi(Sub() frm.btnAddText.PerformClick())
+        Assert.Empty(ReadOnUi(Function() Application.OpenForms.OfType(Of frmImageAddText)().ToArray()))
     End Sub
 
     <Fact>
