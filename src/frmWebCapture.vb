@@ -45,36 +45,36 @@ Public Class frmWebCapture
         Dim intWinTop As Integer
         Dim intWinWidth As Integer
         Dim intWinHeight As Integer
-        Dim intHorzScrollBarOffset As Integer
-        Dim intVertScrollBarOffset As Integer
+        Dim intScrollBarOffset As Integer
+        Dim intBorderOffset As Integer
         ' Each step is 20 px smaller than the window so the scrollbar is left out of the next
         ' tile.
-        intHorzScrollBarOffset = 20
+        intScrollBarOffset = 20
         ' This 2 px inset keeps the control's border out of the grab.
-        intVertScrollBarOffset = 2
+        intBorderOffset = 2
         Dim intDocumentHeight As Integer
         Dim intDocumentWidth As Integer
         Dim objPicBoxSave As Object
         Dim tmpImage As System.Drawing.Image
 
-        Dim holddoc As HTMLDocument = CType(axwebbrowser1.Document, HTMLDocument)
+        Dim holddoc As HTMLDocument = CType(AxWebBrowser1.Document, HTMLDocument)
         ' The body's scrollWidth and scrollHeight give the full page size, not just the visible
         ' part.
-        intDocumentWidth = CType(CType(holddoc, DispHTMLDocument).parentWindow.document.body.getAttribute("scrollWidth", 0), Integer)
-        intDocumentHeight = CType(CType(holddoc, DispHTMLDocument).parentWindow.document.body.getAttribute("scrollHeight", 0), Integer)
+        intDocumentWidth = CType(holddoc.parentWindow.document.body.getAttribute("scrollWidth", 0), Integer)
+        intDocumentHeight = CType(holddoc.parentWindow.document.body.getAttribute("scrollHeight", 0), Integer)
 
-        intWinLeft = AxWebBrowser1.Left + intVertScrollBarOffset
+        intWinLeft = AxWebBrowser1.Left + intBorderOffset
 
-        intWinTop = AxWebBrowser1.Top + intVertScrollBarOffset
-        intWinWidth = AxWebBrowser1.Width - intVertScrollBarOffset
-        intWinHeight = AxWebBrowser1.Height - intVertScrollBarOffset
+        intWinTop = AxWebBrowser1.Top + intBorderOffset
+        intWinWidth = AxWebBrowser1.Width - intBorderOffset
+        intWinHeight = AxWebBrowser1.Height - intBorderOffset
 
-        Dim intWidthRatio As Double = intDocumentWidth / (intWinWidth - intHorzScrollBarOffset)
-        Dim intHeightRatio As Double = intDocumentHeight / (intWinHeight - intHorzScrollBarOffset)
+        Dim dblWidthRatio As Double = intDocumentWidth / (intWinWidth - intScrollBarOffset)
+        Dim dblHeightRatio As Double = intDocumentHeight / (intWinHeight - intScrollBarOffset)
 
         ' Round up so a partial last tile still gets its own grab.
-        Dim intXFrags As Integer = CType(Math.Ceiling(intWidthRatio), Integer)
-        Dim intYFrags As Integer = CType(Math.Ceiling(intHeightRatio), Integer)
+        Dim intXFrags As Integer = CType(Math.Ceiling(dblWidthRatio), Integer)
+        Dim intYFrags As Integer = CType(Math.Ceiling(dblHeightRatio), Integer)
 
         picWorking = New Bitmap(intWinWidth, intWinHeight, g)
         objPicBoxSave = New Bitmap(intDocumentWidth, intDocumentHeight, g)
@@ -87,8 +87,8 @@ Public Class frmWebCapture
         ' The second row starts at the leftover height, not one full step. Example: a 720x464
         ' browser gives a 462 px window and a 442 px step. A 1000 px page then needs 3 rows, the
         ' leftover is 1000 - 2*442 = 116, and rows are asked for at y = 0, 116 and 558.
-        Dim intFinalHeight As Integer = intDocumentHeight - (intYFrags - 1) * (intWinHeight - intHorzScrollBarOffset)
-        Dim IntFinalWidth As Integer = intDocumentWidth - intVertScrollBarOffset - (intXFrags - 1) * (intWinWidth - intHorzScrollBarOffset)
+        Dim intFinalHeight As Integer = intDocumentHeight - (intYFrags - 1) * (intWinHeight - intScrollBarOffset)
+        Dim intFinalWidth As Integer = intDocumentWidth - intBorderOffset - (intXFrags - 1) * (intWinWidth - intScrollBarOffset)
 
 
         For tmpX As Integer = 0 To intXFrags - 1
@@ -97,15 +97,15 @@ Public Class frmWebCapture
                 intXCoord = 0
 
             ElseIf tmpX = 1 Then
-                intXCoord = IntFinalWidth
+                intXCoord = intFinalWidth
 
             Else
-                intXCoord += intWinWidth - intHorzScrollBarOffset
+                intXCoord += intWinWidth - intScrollBarOffset
 
             End If
             ' Pull x back inside the page when a step passes the page width.
             If intXCoord > intDocumentWidth Then
-                intXCoord = intDocumentWidth - intWinWidth - intHorzScrollBarOffset
+                intXCoord = intDocumentWidth - intWinWidth - intScrollBarOffset
             End If
 
             For tmpY As Integer = 0 To intYFrags - 1
@@ -114,15 +114,15 @@ Public Class frmWebCapture
                 ElseIf tmpY = 1 Then
                     intYCoord = intFinalHeight
                 Else
-                    intYCoord += intWinHeight - intHorzScrollBarOffset
+                    intYCoord += intWinHeight - intScrollBarOffset
                 End If
 
                 ' Scroll before each grab, because GetBMPFrag copies only what is painted on
                 ' screen at that moment.
-                CType(holddoc, DispHTMLDocument).parentWindow.scrollTo(intXCoord, intYCoord)
+                holddoc.parentWindow.scrollTo(intXCoord, intYCoord)
                 ' The page scrolls no further than its end, so the position is read back.
-                intXCoord = CType(CType(holddoc, DispHTMLDocument).parentWindow.document.body.getAttribute("scrollLeft", 0), Integer)
-                intYCoord = CType(CType(holddoc, DispHTMLDocument).parentWindow.document.body.getAttribute("scrollTop", 0), Integer)
+                intXCoord = CType(holddoc.parentWindow.document.body.getAttribute("scrollLeft", 0), Integer)
+                intYCoord = CType(holddoc.parentWindow.document.body.getAttribute("scrollTop", 0), Integer)
                 ' Let the browser repaint the scrolled page before it is copied.
                 Application.DoEvents()
                 picWorking = GetBMPFrag(intWinLeft, intWinTop, intWinWidth, intWinHeight)
@@ -139,21 +139,19 @@ Public Class frmWebCapture
             Next tmpY
         Next tmpX
 
-        Dim salvarWidth As Integer = intDocumentWidth
-        Dim salvarHeight As Integer = intDocumentHeight
-        Dim imaChida As Object
-        imaChida = New Bitmap(salvarWidth, salvarHeight, g)
-        Dim g1 As Graphics = Graphics.FromImage(imaChida)
-        g1.DrawImage(objPicBoxSave, 0, 0, salvarWidth, salvarHeight)
+        Dim bmpPage As Bitmap
+        bmpPage = New Bitmap(intDocumentWidth, intDocumentHeight, g)
+        Dim g1 As Graphics = Graphics.FromImage(bmpPage)
+        g1.DrawImage(objPicBoxSave, 0, 0, intDocumentWidth, intDocumentHeight)
         g1.Dispose()
         tmpGraphics.Dispose()
         objPicBoxSave.Dispose()
         g.Dispose()
 
         ' The rest of the application reads the result from mBMP.
-        mBMP = imaChida
+        mBMP = bmpPage
 
-        GetWebPage = imaChida
+        GetWebPage = bmpPage
 
     End Function
     Private Function GetBMPFrag(ByVal intWinLeft As Integer,
@@ -163,9 +161,9 @@ Public Class frmWebCapture
         Dim g As Graphics = CreateGraphics()
         Dim picReturn As Bitmap
         picReturn = New Bitmap(intWinWidth, intWinHeight, g)
-        Dim tmpPicBoxImage As Graphics = Graphics.FromImage(picReturn)
+        Dim gPicReturn As Graphics = Graphics.FromImage(picReturn)
 
-        Dim tmp_hBMPDestDC As IntPtr = tmpPicBoxImage.GetHdc
+        Dim tmp_hBMPDestDC As IntPtr = gPicReturn.GetHdc
         Dim tmp_hWndSrcDC As IntPtr = g.GetHdc
 
         ' This copies the form's pixels at the control's spot, so the browser must be visible and
@@ -176,8 +174,8 @@ Public Class frmWebCapture
         ' Release both device contexts before the bitmap is returned, since GDI+ cannot draw with
         ' a Graphics while its HDC is held.
         g.ReleaseHdc(tmp_hWndSrcDC)
-        tmpPicBoxImage.ReleaseHdc(tmp_hBMPDestDC)
-        tmpPicBoxImage.Dispose()
+        gPicReturn.ReleaseHdc(tmp_hBMPDestDC)
+        gPicReturn.Dispose()
         g.Dispose()
         Return picReturn
 
@@ -226,7 +224,7 @@ Public Class frmWebCapture
         For Each web In shellwin
             ' ShellWindows also lists File Explorer windows, so only entries whose program is
             ' iexplore are kept.
-            exeName = IO.Path.GetFileNameWithoutExtension(CType(web, Object).FullName).ToLower()
+            exeName = IO.Path.GetFileNameWithoutExtension(web.FullName).ToLower()
             If exeName.Equals("iexplore") Then
                 wb = web
                 locName = DirectCast(web, SHDocVw.IWebBrowser).LocationURL

@@ -16,7 +16,7 @@ Namespace SHDocVw
     End Interface
 
     ''' <summary>
-    ''' One listed window. FullName is public too, for callers that read it through late binding.
+    ''' One listed window.
     ''' </summary>
     Public Class ShellWindow
         Implements WebBrowser
