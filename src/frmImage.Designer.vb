@@ -16,7 +16,7 @@ Partial Class frmImage
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
-    Friend WithEvents Close As System.Windows.Forms.Button
+    Friend WithEvents btnExit As System.Windows.Forms.Button
     Friend WithEvents btnSaveBitmap As System.Windows.Forms.Button
     Friend WithEvents MainMenu1 As System.Windows.Forms.MainMenu
     Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
@@ -49,7 +49,7 @@ Partial Class frmImage
         Me.Label2 = New System.Windows.Forms.Label
         Me.Label1 = New System.Windows.Forms.Label
         Me.PictureBox1 = New System.Windows.Forms.PictureBox
-        Me.Close = New System.Windows.Forms.Button
+        Me.btnExit = New System.Windows.Forms.Button
         Me.btnSaveBitmap = New System.Windows.Forms.Button
         Me.btnLoadFile = New System.Windows.Forms.Button
         Me.MainMenu1 = New System.Windows.Forms.MainMenu
@@ -123,15 +123,15 @@ Partial Class frmImage
         Me.PictureBox1.TabIndex = 12
         Me.PictureBox1.TabStop = False
         '
-        'Close
+        'btnExit
         '
-        Me.Close.BackColor = System.Drawing.SystemColors.Control
-        Me.Close.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Close.Location = New System.Drawing.Point(8, 496)
-        Me.Close.Name = "Close"
-        Me.Close.Size = New System.Drawing.Size(112, 24)
-        Me.Close.TabIndex = 11
-        Me.Close.Text = "Exit"
+        Me.btnExit.BackColor = System.Drawing.SystemColors.Control
+        Me.btnExit.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnExit.Location = New System.Drawing.Point(8, 496)
+        Me.btnExit.Name = "btnExit"
+        Me.btnExit.Size = New System.Drawing.Size(112, 24)
+        Me.btnExit.TabIndex = 11
+        Me.btnExit.Text = "Exit"
         '
         'btnSaveBitmap
         '
@@ -334,7 +334,7 @@ Partial Class frmImage
         Me.Controls.Add(Me.btnLoadFile)
         Me.Controls.Add(Me.pnlPictureBox)
         Me.Controls.Add(Me.btnClipboard)
-        Me.Controls.Add(Me.Close)
+        Me.Controls.Add(Me.btnExit)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Menu = Me.MainMenu1
         Me.Name = "frmImage"

@@ -287,7 +287,7 @@ Public Class frmImage
 	''' <summary>
 	''' End stops the process at once; FormClosing and Dispose are not run.
 	''' </summary>
-	Private Sub Close_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Close.Click
+	Private Sub btnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
 		End
 	End Sub
 	Private Sub Picturebox1_MouseDown(ByVal sender As Object, ByVal ex As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseDown
@@ -311,26 +311,26 @@ Public Class frmImage
 		mblnCroping = False
 	End Sub
 	Private Sub Picturebox1_MouseMove(ByVal sender As Object, ByVal ex As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseMove
-		Dim mintLeft, mintTop, mintWidth, mintHeight As Integer
+		Dim intLeft, intTop, intWidth, intHeight As Integer
 		If ex.Button = MouseButtons.Left And mblnCroping Then
 			gr = PictureBox1.CreateGraphics()
 			' Normalises a drag in any direction to a top-left rectangle. Example: start X 100,
 			' current X 40 gives left 40, width 60.
-			mintWidth = ex.X - mintXstartPt
-			If mintWidth < 0 Then
-				mintLeft = mintXstartPt + mintWidth
-				mintWidth = -mintWidth
+			intWidth = ex.X - mintXstartPt
+			If intWidth < 0 Then
+				intLeft = mintXstartPt + intWidth
+				intWidth = -intWidth
 			Else
-				mintLeft = mintXstartPt
+				intLeft = mintXstartPt
 			End If
-			mintHeight = ex.Y - mintYstartPt
-			If mintHeight < 0 Then
-				mintTop = mintYstartPt + mintHeight
-				mintHeight = -mintHeight
+			intHeight = ex.Y - mintYstartPt
+			If intHeight < 0 Then
+				intTop = mintYstartPt + intHeight
+				intHeight = -intHeight
 			Else
-				mintTop = mintYstartPt
+				intTop = mintYstartPt
 			End If
-			Dim rct As New Rectangle(mintLeft, mintTop, mintWidth, mintHeight)
+			Dim rct As New Rectangle(intLeft, intTop, intWidth, intHeight)
 			'refresh picturebox so you don't leave visible traces of cropping rectangles
 			Me.Refresh()
 			'set brush colors
@@ -362,27 +362,27 @@ Public Class frmImage
 		'y2-y1
 		Dim intHeight As Integer = mintYendPt - mintYstartPt
 		'ensure that x,y start points are top left
-		Dim mintLeft As Integer
+		Dim intLeft As Integer
 		If intWidth < 0 Then
-			mintLeft = mintXstartPt + intWidth
+			intLeft = mintXstartPt + intWidth
 			intWidth = -intWidth
 		Else
-			mintLeft = mintXstartPt
+			intLeft = mintXstartPt
 		End If
-		Dim mintTop As Integer
+		Dim intTop As Integer
 		If intHeight < 0 Then
-			mintTop = mintYstartPt + intHeight
+			intTop = mintYstartPt + intHeight
 			intHeight = -intHeight
 		Else
-			mintTop = mintYstartPt
+			intTop = mintYstartPt
 		End If
 		bmpclipimage = CType(PictureBox1.Image.Clone(), Bitmap)
 		With PictureBox1
 			' End points must lie inside the picture box; .Top and .Left cancel out, so this
 			' compares mintYendPt with Height and mintXendPt with Width. A zero-size or
 			' out-of-range selection leaves the image unchanged.
-			If intWidth > 0 And intHeight > 0 And 0 <= mintTop And 0 <= mintLeft And .Top + .Height > .Top + mintYendPt And .Left + .Width > .Left + mintXendPt Then
-				Dim gfxCropSquare As New Rectangle(mintLeft, mintTop, intWidth, intHeight)
+			If intWidth > 0 And intHeight > 0 And 0 <= intTop And 0 <= intLeft And .Top + .Height > .Top + mintYendPt And .Left + .Width > .Left + mintXendPt Then
+				Dim gfxCropSquare As New Rectangle(intLeft, intTop, intWidth, intHeight)
 				Dim bmpCrop As Bitmap = bmpclipimage.Clone(gfxCropSquare, Imaging.PixelFormat.DontCare)
 				PictureBox1.Width = intWidth
 				PictureBox1.Height = intHeight
@@ -507,14 +507,14 @@ Public Class frmImage
 	End Sub
 	Private Sub btnAddText_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddText.Click
 		Dim myImageAddtextForm As frmImageAddText
-		Dim mblnAddText As Boolean
+		Dim blnAddText As Boolean
 		Dim myGraphic As System.Drawing.Graphics
 		Dim imageTarget As Object
 		Dim myStringFrmt As StringFormat
 		Dim myBrush As SolidBrush
 		Dim myBackBrush As SolidBrush
 		Dim myRectF As Object
-		Dim mintoptlocate As Integer
+		Dim intOptLocate As Integer
 		Dim intImageWidth As Integer
 		Dim intImageHeight As Integer
 		Dim intImageXloc As Integer
@@ -530,19 +530,19 @@ Public Class frmImage
 		myImageAddtextForm.ShowDialog()
 		' The dialog ends by hiding itself, which on Mono leaves this window disabled.
 		Me.Enabled = True
-		mblnAddText = myImageAddtextForm.mblnAddText
+		blnAddText = myImageAddtextForm.mblnAddText
 		TB = myImageAddtextForm.TextBox1
 		TB.Height = calcTextBoxHeight(TB, intImageWidth)
-		mintoptlocate = myImageAddtextForm.mintOptLocate
+		intOptLocate = myImageAddtextForm.mintOptLocate
 		myImageAddtextForm.Close()
 		Me.Visible = True
-		If mblnAddText Then
+		If blnAddText Then
 			myGraphic = Me.CreateGraphics()
 			' 0 puts the caption above, growing the image by the text height; 1 puts it below; any
 			' other value keeps the height and draws the caption band at y 0 over the image.
 			' Example: 300x200 image, 48 px text, option 0 gives 300x248 with the picture starting
 			' at y 48.
-			Select Case mintoptlocate
+			Select Case intOptLocate
 				Case 0
 					intNewImageHeight = PictureBox1.Image.Height + TB.Height
 					imageTarget = New Bitmap(PictureBox1.Image.Width, intNewImageHeight, myGraphic)
@@ -576,7 +576,7 @@ Public Class frmImage
 			bmpClone = PictureBox1.Image
 			Dim intOrigYloc, intTextYloc As Integer
 			Dim intTextXloc As Integer = 0
-			Select Case mintoptlocate
+			Select Case intOptLocate
 				Case 0 'above
 					intOrigYloc = TB.Height
 				Case 1 'below
@@ -604,7 +604,7 @@ Public Class frmImage
 					myStringFrmt.Alignment = StringAlignment.Center
 				End If
 			End With
-			Select Case mintoptlocate
+			Select Case intOptLocate
 				Case 0 'above
 					intTextYloc = 0
 				Case 1
@@ -641,28 +641,27 @@ Public Class frmImage
 		' Returned image.
 		Dim bmp As Bitmap
 		' Graphics object for returned image.
-		Dim g_out As Graphics
-		' dc_desktop holds the new bitmap's device context and receives the copy; dc_out holds
-		' this form's and is the source.
-		Dim dc_desktop As IntPtr
-		Dim dc_out As IntPtr
+		Dim g_bmp As Graphics
+		' The new bitmap's device context receives the copy; this form's is the source.
+		Dim dc_bmp As IntPtr
+		Dim dc_form As IntPtr
 		g = Me.CreateGraphics
 		' Returns an intWinWidth x intWinHeight bitmap taken from offset (intWinLeft, intWinTop)
 		' of this form.
 		bmp = New Bitmap(intWinWidth, intWinHeight, g)
-		g_out = Graphics.FromImage(bmp)
-		dc_desktop = g_out.GetHdc
-		dc_out = g.GetHdc
+		g_bmp = Graphics.FromImage(bmp)
+		dc_bmp = g_bmp.GetHdc
+		dc_form = g.GetHdc
 		BitBlt( _
-			dc_desktop, _
+			dc_bmp, _
 			0, 0, _
 			intWinWidth, intWinHeight, _
-			dc_out, _
+			dc_form, _
 			intWinLeft, intWinTop, _
 			SRCCOPY)
 		' Each HDC must be released before its Graphics object is used again.
-		g.ReleaseHdc(dc_out)
-		g_out.ReleaseHdc(dc_desktop)
+		g.ReleaseHdc(dc_form)
+		g_bmp.ReleaseHdc(dc_bmp)
 		Return bmp
 
 	End Function
