@@ -57,7 +57,7 @@ Public Class frmImage
 	''' intWidth 200 gives 3 lines; with a font height of 16 the result is 48. A zero intWidth makes
 	''' the line count infinite and the Integer conversion throws.
 	''' </summary>
-	Private Function calcTextBoxHeight(ByRef TxtBox As System.Windows.Forms.RichTextBox, ByVal intWidth As Integer)
+	Private Function calcTextBoxHeight(ByRef TxtBox As System.Windows.Forms.RichTextBox, ByVal intWidth As Integer) As Integer
 		' Returns minimum height needed for text in a multiline TextBox
 		' of the given width. This function ignores any existing line breaks.
 		Dim txtSize As New System.Drawing.SizeF
@@ -67,7 +67,7 @@ Public Class frmImage
 		Dim intTotalWidth As Integer
 		txtSize = grfx.MeasureString(TxtBox.Text, TxtBox.Font)
 		intTotalWidth = CInt(txtSize.Width)
-		sngNumLines = CType(intTotalWidth, System.Single) / intWidth
+		sngNumLines = intTotalWidth / intWidth
 		sngNumLines = CType(System.Math.Ceiling(sngNumLines), System.Single)
 		intCalcHeight = (CType(System.Math.Ceiling(sngNumLines * TxtBox.Font.Height), Integer))
 		grfx.Dispose()
@@ -346,7 +346,6 @@ Public Class frmImage
 	End Sub
 	Private Function AppPath() As String
 		'return path from which the application was run
-		Dim strResults As String = "bitmap1.bmp"
 		Dim strPath As String = System.AppDomain.CurrentDomain.BaseDirectory
 		Dim intLength As Integer = Len(strPath)
 		' Drops the final character and appends a backslash, so a BaseDirectory ending in a
@@ -355,7 +354,7 @@ Public Class frmImage
 		strPath = strPath & "\"
 		Return strPath
 	End Function
-	Public Function clipPictureBox()
+	Public Sub clipPictureBox()
 		Dim bmpclipimage As Bitmap
 		'x2-x1
 		Dim intWidth As Integer = mintXendPt - mintXstartPt
@@ -397,7 +396,7 @@ Public Class frmImage
 		mintYstartPt = 0
 		mintXendPt = 0
 		mintYendPt = 0
-	End Function
+	End Sub
 	Private Sub InitilizeForm()
 		'set pic box to default size
 		Dim objclipboard As New Object()
@@ -432,8 +431,8 @@ Public Class frmImage
 		' so a 500% request becomes 410% and yields 3280x2460.
 		intMaxWidth = Me.pnlPictureBox.Width * 5
 		intMaxHeight = Me.pnlPictureBox.Height * 10
-		sngMaxWidthPct = (100! * intMaxWidth / CType(mBMPIn, Bitmap).Width)
-		sngMaxHeightPct = (100! * intMaxHeight / CType(mBMPIn, Bitmap).Height)
+		sngMaxWidthPct = (100! * intMaxWidth / mBMPIn.Width)
+		sngMaxHeightPct = (100! * intMaxHeight / mBMPIn.Height)
 		If sngResizePct > sngMaxWidthPct Or sngResizePct > sngMaxHeightPct Then
 			If sngMaxWidthPct < sngMaxHeightPct Then
 				sngResizePct = sngMaxWidthPct
@@ -441,8 +440,8 @@ Public Class frmImage
 				sngResizePct = sngMaxHeightPct
 			End If
 		End If
-		intResizeWidth = CType(System.Math.Ceiling(CType(mBMPIn, Bitmap).Width * sngResizePct / 100), Integer)
-		intResizeHeight = CType(System.Math.Ceiling(CType(mBMPIn, Bitmap).Height * sngResizePct / 100), Integer)
+		intResizeWidth = CType(System.Math.Ceiling(mBMPIn.Width * sngResizePct / 100), Integer)
+		intResizeHeight = CType(System.Math.Ceiling(mBMPIn.Height * sngResizePct / 100), Integer)
 		bmpResize = New Bitmap(mBMPIn, intResizeWidth, intResizeHeight)
 		With PictureBox1
 			.SizeMode = PictureBoxSizeMode.Normal
@@ -456,7 +455,7 @@ Public Class frmImage
 			If .Height <= 64 Then
 				.Height = .Height + 4
 			End If
-			.Image = CType(bmpResize, System.Drawing.Image)
+			.Image = bmpResize
 		End With
 		bmpResize = Nothing
 	End Sub
@@ -520,7 +519,7 @@ Public Class frmImage
 		Dim intImageXloc As Integer
 		Dim intImageYloc As Integer
 		Dim intNewImageHeight As Integer
-		Dim TB As New System.Windows.Forms.RichTextBox
+		Dim TB As System.Windows.Forms.RichTextBox
 		' With no image there is nothing to caption.
 		If PictureBox1.Image Is Nothing Then Exit Sub
 		intImageWidth = PictureBox1.Image.Width
@@ -572,8 +571,7 @@ Public Class frmImage
 					intImageYloc = 0
 			End Select
 			' store original image behind the text box that is to be added
-			Dim bmpClone As Object = New Bitmap(PictureBox1.Image.Width, PictureBox1.Image.Height, myGraphic)
-			bmpClone = PictureBox1.Image
+			Dim bmpClone As Object = PictureBox1.Image
 			Dim intOrigYloc, intTextYloc As Integer
 			Dim intTextXloc As Integer = 0
 			Select Case intOptLocate
