@@ -224,7 +224,7 @@ Public Class frmImage
 		Try
 			With Me.SaveFileDialog1
 				.Title = "Select target image format"
-				.Filter = "BMP|*.bmp;|JEPG|*.jpeg;|GIF|*.gif;|PNG|*.png;|TIF|*.tif;"
+				.Filter = "BMP|*.bmp;|JPEG|*.jpeg;|GIF|*.gif;|PNG|*.png;|TIF|*.tif;"
 				.OverwritePrompt = True
 				'need this reference so that you don't get error message from.Save about bitmap being opened with
 				'a different definition because of a reference being attached to another form
