@@ -1,14 +1,8 @@
-Imports Microsoft.VisualBasic
-Imports System
-
 Public Class ClipboardWrapper
 
     Private isOpen As Boolean
 
     Private Declare Ansi Function CloseClipboard Lib "user32" () As Integer
-
-    Public Sub New()
-    End Sub
 
     ''' <summary>
     ''' CloseClipboard runs only while marked open; isOpen always ends False.

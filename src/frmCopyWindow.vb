@@ -62,10 +62,10 @@ Public Class frmCopyWindow
             Do
             Loop Until Me.Visible = False
 
-            Dim dd As Date
-            dd = DateAdd("s", 2, Now)
+            Dim dteWaitUntil As Date
+            dteWaitUntil = DateAdd("s", 2, Now)
             Do
-            Loop Until Now > dd
+            Loop Until Now > dteWaitUntil
             ' The scan code sent depends on the OS major version read at load: 0 above version 4,
             ' otherwise 1. Each press is followed by its release.
             If mblnAboveVer4 = True Then
@@ -102,10 +102,10 @@ Public Class frmCopyWindow
             Else
                 btnCopyWeb.Enabled = False
                 btnCopyWindow.Enabled = False
-                Dim dd As Date
-                dd = DateAdd("s", 2, Now)
+                Dim dteWaitUntil As Date
+                dteWaitUntil = DateAdd("s", 2, Now)
                 Do
-                Loop Until Now > dd
+                Loop Until Now > dteWaitUntil
                 Me.Visible = False
             End If
         Catch
