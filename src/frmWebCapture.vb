@@ -76,7 +76,6 @@ Public Class frmWebCapture
         Dim intXFrags As Integer = CType(Math.Ceiling(dblWidthRatio), Integer)
         Dim intYFrags As Integer = CType(Math.Ceiling(dblHeightRatio), Integer)
 
-        picWorking = New Bitmap(intWinWidth, intWinHeight, g)
         objPicBoxSave = New Bitmap(intDocumentWidth, intDocumentHeight, g)
 
         Dim tmpGraphics As Graphics = Graphics.FromImage(objPicBoxSave)
